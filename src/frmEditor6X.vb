@@ -1,0 +1,180 @@
+Imports System.IO
+
+Public Class frmEditor6X
+
+    Dim sOpenPath As String
+    Dim sSavePath As String
+
+    ''' <summary>
+    ''' The arrays below are declared with upper bound MAX_ENTRYS, so valid indices are 0 through
+    ''' 10000. A larger entry index throws IndexOutOfRangeException.
+    ''' </summary>
+    Const MAX_ENTRYS As Integer = 10000
+
+    Dim numData, szData, ofsText, szHeader As Integer
+
+    Dim data1_ptr(MAX_ENTRYS) As UInt16
+    Dim data1_txt(MAX_ENTRYS)() As Byte
+    Dim data1_txt_str(MAX_ENTRYS) As String
+
+    Dim data2_ptr(MAX_ENTRYS) As UInt16
+    Dim data2_txt(MAX_ENTRYS)() As Byte
+    Dim data2_txt_str(MAX_ENTRYS) As String
+
+    Dim data3_ptr(MAX_ENTRYS) As UInt16
+    Dim data3_txt(MAX_ENTRYS)() As Byte
+    Dim data3_txt_str(MAX_ENTRYS) As String
+
+    Dim data4_ptr(MAX_ENTRYS) As UInt16
+    Dim data4_txt(MAX_ENTRYS)() As Byte
+    Dim data4_txt_str(MAX_ENTRYS) As String
+
+    Dim data5_ptr(MAX_ENTRYS) As UInt16
+    Dim data5_txt(MAX_ENTRYS)() As Byte
+    Dim data5_txt_str(MAX_ENTRYS) As String
+
+    Dim data6_ptr(MAX_ENTRYS) As UInt16
+    Dim data6_txt(MAX_ENTRYS)() As Byte
+    Dim data6_txt_str(MAX_ENTRYS) As String
+
+    Dim data7_ptr(MAX_ENTRYS) As UInt16
+    Dim data7_txt(MAX_ENTRYS)() As Byte
+    Dim data7_txt_str(MAX_ENTRYS) As String
+
+    Private Sub mnuOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpen.Click
+        If OpenFileDlg("*.dat|*.dat", "Load Item Data", sOpenPath) Then
+            ReadFile(sOpenPath)
+        End If
+    End Sub
+
+    Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
+        If SaveFileDlg("*.dat|*.dat", "Save Item Data", Path.GetFileName(sOpenPath), sSavePath) Then
+            WriteFile(sSavePath)
+        End If
+    End Sub
+
+    Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
+        Me.Close()
+    End Sub
+
+    Private Sub mnuReloadThingyTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReloadThingyTable.Click
+        ' The checkbox takes effect only when the table is reloaded here.
+        If chkASCII.Checked = True Then
+            ReadThingyTable(True)
+        Else
+            ReadThingyTable(False)
+        End If
+    End Sub
+
+    Private Sub ReadFile(ByVal Path As String)
+        Dim f As BinaryReader = New BinaryReader(File.OpenRead(Path))
+
+        lstData.Items.Clear()
+
+        ' The header starts at byte 16 with four little-endian Int32 values: count, record size,
+        ' text offset and header size.
+        f.BaseStream.Seek(16, SeekOrigin.Begin)
+
+        numData = f.ReadInt32
+        szData = f.ReadInt32
+        ofsText = f.ReadInt32
+        szHeader = f.ReadInt32
+
+        For i As Integer = 0 To numData
+
+            data1_ptr(i) = f.ReadUInt16
+            f.BaseStream.Seek(2, SeekOrigin.Current)
+
+            data2_ptr(i) = f.ReadUInt16
+            f.BaseStream.Seek(2, SeekOrigin.Current)
+
+            data3_ptr(i) = f.ReadUInt16
+            f.BaseStream.Seek(2, SeekOrigin.Current)
+
+            data4_ptr(i) = f.ReadUInt16
+            f.BaseStream.Seek(2, SeekOrigin.Current)
+
+            data5_ptr(i) = f.ReadUInt16
+            f.BaseStream.Seek(2, SeekOrigin.Current)
+
+            data6_ptr(i) = f.ReadUInt16
+            f.BaseStream.Seek(2, SeekOrigin.Current)
+
+            f.BaseStream.Seek(48, SeekOrigin.Current)
+
+            data7_ptr(i) = f.ReadUInt16
+            f.BaseStream.Seek(2, SeekOrigin.Current)
+
+            ' Each record holds six 2-byte pointers, each followed by 2 skipped bytes (24), then
+            ' 48 skipped bytes, then the seventh pointer and its 2 padding bytes (4), so 76 bytes
+            ' are consumed. This seek skips the rest of a record of szData bytes; for example,
+            ' szData 128 skips 52.
+            f.BaseStream.Seek(szData - 76, SeekOrigin.Current)
+            ' Saves the start of the next record, because the text reads below seek to absolute
+            ' offsets.
+            Dim pos As Long = f.BaseStream.Position
+            
+            ' A text starts at ofsText + szHeader + pointer. For example, 0x100 + 0x20 + 0x10
+            ' gives 0x130.
+            f.BaseStream.Seek(ofsText + szHeader + data1_ptr(i), SeekOrigin.Begin)
+            data1_txt(i) = ReadTextArray(f)
+            f.BaseStream.Seek(ofsText + szHeader + data2_ptr(i), SeekOrigin.Begin)
+            data2_txt(i) = ReadTextArray(f)
+            f.BaseStream.Seek(ofsText + szHeader + data3_ptr(i), SeekOrigin.Begin)
+            data3_txt(i) = ReadTextArray(f)
+            f.BaseStream.Seek(ofsText + szHeader + data4_ptr(i), SeekOrigin.Begin)
+            data4_txt(i) = ReadTextArray(f)
+            f.BaseStream.Seek(ofsText + szHeader + data5_ptr(i), SeekOrigin.Begin)
+            data5_txt(i) = ReadTextArray(f)
+            f.BaseStream.Seek(ofsText + szHeader + data6_ptr(i), SeekOrigin.Begin)
+            data6_txt(i) = ReadTextArray(f)
+            f.BaseStream.Seek(ofsText + szHeader + data7_ptr(i), SeekOrigin.Begin)
+            data7_txt(i) = ReadTextArray(f)
+
+            ' Returns to the saved record position so the next iteration reads the following
+            ' record.
+            f.BaseStream.Seek(pos, SeekOrigin.Begin)
+            ' D4 pads the index to four digits, so entry 7 is listed as "0007".
+            Dim listItem As String = String.Format("{0:D4} - {1}", i, TranslateWithTableHEXtoCHAR(ByteArrayToString(data1_txt(i), data1_txt(i).Length)))
+            lstData.Items.Add(listItem)
+       Next
+
+        f.Close()
+    End Sub
+
+    Private Sub WriteFile(ByVal Path As String)
+    End Sub
+
+    Private Sub lstData_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstData.SelectedIndexChanged
+        Dim i As Integer = lstData.SelectedIndex
+        ' SelectedIndex is -1 when nothing is selected, for example after the list is cleared.
+        If (i > -1) Then
+            data1_txt_str(i) = ByteArrayToString(data1_txt(i), 0)
+            data2_txt_str(i) = ByteArrayToString(data2_txt(i), 0)
+            data3_txt_str(i) = ByteArrayToString(data3_txt(i), 0)
+            data4_txt_str(i) = ByteArrayToString(data4_txt(i), 0)
+            data5_txt_str(i) = ByteArrayToString(data5_txt(i), 0)
+            data6_txt_str(i) = ByteArrayToString(data6_txt(i), 0)
+            data7_txt_str(i) = ByteArrayToString(data7_txt(i), 0)
+
+            txtText1ENC.Text = data1_txt_str(i)
+            txtText2ENC.Text = data2_txt_str(i)
+            txtText3ENC.Text = data3_txt_str(i)
+            txtText4ENC.Text = data4_txt_str(i)
+            txtText5ENC.Text = data5_txt_str(i)
+            txtText6ENC.Text = data6_txt_str(i)
+            txtText7ENC.Text = data7_txt_str(i)
+
+
+            txtText1.Text = TranslateWithTableHEXtoCHAR(data1_txt_str(i))
+            txtText2.Text = TranslateWithTableHEXtoCHAR(data2_txt_str(i))
+            txtText3.Text = TranslateWithTableHEXtoCHAR(data3_txt_str(i))
+            txtText4.Text = TranslateWithTableHEXtoCHAR(data4_txt_str(i))
+            txtText5.Text = TranslateWithTableHEXtoCHAR(data5_txt_str(i))
+            txtText6.Text = TranslateWithTableHEXtoCHAR(data6_txt_str(i))
+            txtText7.Text = TranslateWithTableHEXtoCHAR(data7_txt_str(i))
+
+        End If
+    End Sub
+
+End Class

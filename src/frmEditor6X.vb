@@ -41,6 +41,17 @@ Public Class frmEditor6X
     Dim data7_txt(MAX_ENTRYS)() As Byte
     Dim data7_txt_str(MAX_ENTRYS) As String
 
+    Dim data1_data(MAX_ENTRYS) As UInt16
+    Dim data2_data(MAX_ENTRYS) As UInt16
+    Dim data3_data(MAX_ENTRYS) As UInt16
+    Dim data4_data(MAX_ENTRYS) As UInt16
+    Dim data5_data(MAX_ENTRYS) As UInt16
+    Dim data6_data(MAX_ENTRYS) As UInt16
+    Dim data7_data(MAX_ENTRYS) As UInt16
+
+    Dim other_data(MAX_ENTRYS)() As Byte
+    Dim other_data2(MAX_ENTRYS)() As Byte
+
     Private Sub mnuOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpen.Click
         If OpenFileDlg("*.dat|*.dat", "Load Item Data", sOpenPath) Then
             ReadFile(sOpenPath)
@@ -83,33 +94,33 @@ Public Class frmEditor6X
         For i As Integer = 0 To numData
 
             data1_ptr(i) = f.ReadUInt16
-            f.BaseStream.Seek(2, SeekOrigin.Current)
+            data1_data(i) = f.ReadUInt16
 
             data2_ptr(i) = f.ReadUInt16
-            f.BaseStream.Seek(2, SeekOrigin.Current)
+            data2_data(i) = f.ReadUInt16
 
             data3_ptr(i) = f.ReadUInt16
-            f.BaseStream.Seek(2, SeekOrigin.Current)
+            data3_data(i) = f.ReadUInt16
 
             data4_ptr(i) = f.ReadUInt16
-            f.BaseStream.Seek(2, SeekOrigin.Current)
+            data4_data(i) = f.ReadUInt16
 
             data5_ptr(i) = f.ReadUInt16
-            f.BaseStream.Seek(2, SeekOrigin.Current)
+            data5_data(i) = f.ReadUInt16
 
             data6_ptr(i) = f.ReadUInt16
-            f.BaseStream.Seek(2, SeekOrigin.Current)
+            data6_data(i) = f.ReadUInt16
 
-            f.BaseStream.Seek(48, SeekOrigin.Current)
+            other_data(i) = f.ReadBytes(48)
 
             data7_ptr(i) = f.ReadUInt16
-            f.BaseStream.Seek(2, SeekOrigin.Current)
+            data7_data(i) = f.ReadUInt16
 
-            ' Each record holds six 2-byte pointers, each followed by 2 skipped bytes (24), then
-            ' 48 skipped bytes, then the seventh pointer and its 2 padding bytes (4), so 76 bytes
-            ' are consumed. This seek skips the rest of a record of szData bytes; for example,
-            ' szData 128 skips 52.
-            f.BaseStream.Seek(szData - 76, SeekOrigin.Current)
+            ' Each record holds six 2-byte pointers, each followed by 2 data bytes (24), then
+            ' 48 other bytes, then the seventh pointer and its 2 data bytes (4), so 76 bytes
+            ' are consumed. other_data2 keeps the rest of a record of szData bytes; for example,
+            ' szData 128 leaves 52.
+            other_data2(i) = f.ReadBytes(szData - 76)
             ' Saves the start of the next record, because the text reads below seek to absolute
             ' offsets.
             Dim pos As Long = f.BaseStream.Position
@@ -143,6 +154,80 @@ Public Class frmEditor6X
     End Sub
 
     Private Sub WriteFile(ByVal Path As String)
+        ' File.OpenWrite does not truncate, so a shorter save would keep old bytes at the end.
+        DeleteFileIfExist(Path)
+
+        Dim f As BinaryWriter = New BinaryWriter(File.OpenWrite(Path))
+
+        ' Four Int32 values fill the 16 bytes that ReadFile skips before numData.
+        f.Write(1)
+        f.Write(0)
+        f.Write(0)
+        f.Write(0)
+        f.Write(numData)
+        f.Write(szData)
+        f.Write(ofsText)
+        f.Write(szHeader)
+
+        ' Pointers must be rebuilt before the record table is written, because the table carries
+        ' them.
+        RecalculateOffsets()
+
+        For i As Integer = 0 To numData
+            f.Write(data1_ptr(i))
+            f.Write(data1_data(i))
+            f.Write(data2_ptr(i))
+            f.Write(data2_data(i))
+            f.Write(data3_ptr(i))
+            f.Write(data3_data(i))
+            f.Write(data4_ptr(i))
+            f.Write(data4_data(i))
+            f.Write(data5_ptr(i))
+            f.Write(data5_data(i))
+            f.Write(data6_ptr(i))
+            f.Write(data6_data(i))
+            f.Write(other_data(i))
+            f.Write(data7_ptr(i))
+            f.Write(data7_data(i))
+            f.Write(other_data2(i))
+        Next
+
+        ' Texts 1 to 7 of each entry in turn, the order RecalculateOffsets accumulates. The first
+        ' pointer, 0, is the byte right after the record table.
+        For j As Integer = 0 To numData
+            f.Write(data1_txt(j))
+            f.Write(data2_txt(j))
+            f.Write(data3_txt(j))
+            f.Write(data4_txt(j))
+            f.Write(data5_txt(j))
+            f.Write(data6_txt(j))
+            f.Write(data7_txt(j))
+        Next
+
+        f.Close()
+    End Sub
+
+    Private Sub RecalculateOffsets()
+        Dim sum As Integer = 0
+
+        ' CUShort throws an OverflowException once a running offset passes 65535, so the text
+        ' block must stay within 64 KiB.
+        For i As Integer = 0 To numData
+            data1_ptr(i) = CUShort(sum)
+            sum += data1_txt(i).Length
+            data2_ptr(i) = CUShort(sum)
+            sum += data2_txt(i).Length
+            data3_ptr(i) = CUShort(sum)
+            sum += data3_txt(i).Length
+            data4_ptr(i) = CUShort(sum)
+            sum += data4_txt(i).Length
+            data5_ptr(i) = CUShort(sum)
+            sum += data5_txt(i).Length
+            data6_ptr(i) = CUShort(sum)
+            sum += data6_txt(i).Length
+            data7_ptr(i) = CUShort(sum)
+            sum += data7_txt(i).Length
+        Next
     End Sub
 
     Private Sub lstData_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstData.SelectedIndexChanged

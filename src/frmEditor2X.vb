@@ -66,46 +66,54 @@ Public Class frmEditor2X
     Private Sub mnuExportCSV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExportCSV.Click
 
         If SaveFileDlg("*.csv|*.csv", "Save CSV", "export.csv", sSavePath) Then
-
-            Dim objWriter As New System.IO.StreamWriter(sSavePath)
-
-            ' Each text is followed by ';', so every line ends with a separator.
-            For i As Integer = 0 To numData
-                'Data 1
-                objWriter.Write(TranslateWithTableHEXtoCHAR(ByteArrayToString(data1_txt(i), 0)) & ";")
-                'Data 2
-                objWriter.Write(TranslateWithTableHEXtoCHAR(ByteArrayToString(data2_txt(i), 0)) & ";")
-
-
-                objWriter.WriteLine()
-            Next
-
-            objWriter.Close()
-
+            ExportCSV(sSavePath)
         End If
+
+    End Sub
+
+    Private Sub ExportCSV(ByVal Path As String)
+
+        Dim objWriter As New System.IO.StreamWriter(Path)
+
+        ' Each text is followed by ';', so every line ends with a separator.
+        For i As Integer = 0 To numData
+            'Data 1
+            objWriter.Write(TranslateWithTableHEXtoCHAR(ByteArrayToString(data1_txt(i), 0)) & ";")
+            'Data 2
+            objWriter.Write(TranslateWithTableHEXtoCHAR(ByteArrayToString(data2_txt(i), 0)) & ";")
+
+
+            objWriter.WriteLine()
+        Next
+
+        objWriter.Close()
 
     End Sub
 
     Private Sub mnuImportCSV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuImportCSV.Click
         If OpenFileDlg("*.csv|*.csv", "Load CSV", sOpenPath) Then
-
-            Dim objReader As New System.IO.StreamReader(sOpenPath)
-            Dim aData() As String
-
-            ' Expects a file already loaded, so lstData has an item for every line. It also
-            ' expects numData + 1 lines in export order. A decoded text containing ';' would shift
-            ' the fields.
-            For i As Integer = 0 To numData
-                aData = Split(objReader.ReadLine(), ";")
-                data1_txt(i) = HexStringToByteArray(TranslateWithTableCHARtoHEX(aData(0), 0))
-                data2_txt(i) = HexStringToByteArray(TranslateWithTableCHARtoHEX(aData(1), 0))
-
-                lstData.Items(i) = String.Format("{0:D4} - {1}", i, aData(0))
-            Next
-
-            objReader.Close()
-
+            ImportCSV(sOpenPath)
         End If
+
+    End Sub
+
+    Private Sub ImportCSV(ByVal Path As String)
+
+        Dim objReader As New System.IO.StreamReader(Path)
+        Dim aData() As String
+
+        ' Expects a file already loaded, so lstData has an item for every line. It also
+        ' expects numData + 1 lines in export order. A decoded text containing ';' would shift
+        ' the fields.
+        For i As Integer = 0 To numData
+            aData = Split(objReader.ReadLine(), ";")
+            data1_txt(i) = HexStringToByteArray(TranslateWithTableCHARtoHEX(aData(0), 0))
+            data2_txt(i) = HexStringToByteArray(TranslateWithTableCHARtoHEX(aData(1), 0))
+
+            lstData.Items(i) = String.Format("{0:D4} - {1}", i, aData(0))
+        Next
+
+        objReader.Close()
 
     End Sub
 

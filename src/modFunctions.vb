@@ -126,24 +126,23 @@ Module modFunctions
 
 #Region "Files"
     Public Function OpenFileDlg(ByVal Filter As String, ByVal Title As String, ByRef Path As String) As Boolean
-        Using dlg As New OpenFileDialog
-            dlg.Filter = Filter
-            dlg.Title = Title
-
-            If dlg.ShowDialog() = DialogResult.OK Then
-                Path = dlg.FileName
-                Return True
-            End If
-        End Using
-
-        Return False
+        Return ShowFileDlg(New OpenFileDialog, Filter, Title, Path)
     End Function
 
     Public Function SaveFileDlg(ByVal Filter As String, ByVal Title As String, ByVal FileName As String, ByRef Path As String) As Boolean
-        Using dlg As New SaveFileDialog
+        Dim dlg As New SaveFileDialog
+        dlg.FileName = FileName
+
+        Return ShowFileDlg(dlg, Filter, Title, Path)
+    End Function
+
+    ''' <summary>
+    ''' Shows the dialog and, when the user picks a file, puts its path into Path.
+    ''' </summary>
+    Private Function ShowFileDlg(ByVal dlg As FileDialog, ByVal Filter As String, ByVal Title As String, ByRef Path As String) As Boolean
+        Using dlg
             dlg.Filter = Filter
             dlg.Title = Title
-            dlg.FileName = FileName
 
             If dlg.ShowDialog() = DialogResult.OK Then
                 Path = dlg.FileName

@@ -26,7 +26,8 @@ Public Class frmEditor1X
     End Sub
 
     Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
-        If SaveFileDlg("*.dat|*.dat", "Save Item Data", System.IO.Path.GetFileName(sOpenPath), sSavePath) = True Then
+        ' There is nothing to save before a file is opened.
+        If lstData.Items.Count > 0 AndAlso SaveFileDlg("*.dat|*.dat", "Save Item Data", System.IO.Path.GetFileName(sOpenPath), sSavePath) = True Then
             Me.WriteFile(sSavePath)
         End If
     End Sub
@@ -83,6 +84,10 @@ Public Class frmEditor1X
     End Sub
 
     Private Sub WriteFile(ByVal Path As String)
+        ' This must run before the old file is deleted and before the record loop, since the
+        ' pointers written there come from it and it fails on a missing text or an overflow.
+        Call RecalculateOffsets()
+
         ' The old file is deleted first because File.OpenWrite does not truncate, so a shorter
         ' output would keep stale trailing bytes.
         DeleteFileIfExist(Path)
@@ -101,15 +106,14 @@ Public Class frmEditor1X
         bwrt.Write(CType(ofsText, Int32))
         bwrt.Write(CType(szHeader, Int32))
 
-        ' This must run before the record loop, since the pointers written there come from it.
-        Call RecalculateOffsets()
-
         For i As Integer = 0 To numData
             bwrt.Write(CType(data1_ptr(i), UInt16))
             bwrt.Write(CType(data1_data(i), UInt16))
             bwrt.Write(CType(other_data(i), Byte()))
         Next
 
+        ' The texts start at ofsText + szHeader, which may lie past the end of the records.
+        bwrt.Seek(pos, SeekOrigin.Begin)
         For i As Integer = 0 To numData
             bwrt.Write(CType(data1_txt(i), Byte()))
         Next

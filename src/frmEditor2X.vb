@@ -43,8 +43,8 @@ Public Class frmEditor2X
     End Sub
 
     Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
-        ' Suggests the name of the file last opened.
-        If SaveFileDlg("*.dat|*.dat", "Save Item Data", IO.Path.GetFileName(sOpenPath), sSavePath) Then
+        ' Suggests the name of the file last opened; there is nothing to save before one is.
+        If lstData.Items.Count > 0 AndAlso SaveFileDlg("*.dat|*.dat", "Save Item Data", IO.Path.GetFileName(sOpenPath), sSavePath) Then
             WriteFile(sSavePath)
         End If
     End Sub
@@ -273,10 +273,13 @@ Public Class frmEditor2X
     End Sub
 
     ''' <summary>
-    ''' Texts are written directly after the record table, while ofsText and szHeader are written
-    ''' unchanged. A reload finds them only if ofsText + szHeader equals the end of that table.
+    ''' Texts are written from ofsText + szHeader, where ReadFile finds them; ofsText and szHeader
+    ''' are written unchanged.
     ''' </summary>
     Private Sub WriteFile(ByVal Path As String)
+
+        ' Recalculate Offsets, before the old file is deleted, since a missing text fails here
+        RecalculateOffsets()
 
         ' Delete File
         DeleteFileIfExist(Path)
@@ -304,9 +307,6 @@ Public Class frmEditor2X
         'Write Size of Header
         BinaryW.Write(szHeader)
 
-        ' Recalculate Offsets
-        RecalculateOffsets()
-
         'Write Others
         For i As Integer = 0 To numData
             ' These pointers come from RecalculateOffsets. The text loop below must keep the same
@@ -319,6 +319,7 @@ Public Class frmEditor2X
         Next
 
         'Write Text
+        BinaryW.Seek(ofs, SeekOrigin.Begin)
         For i As Integer = 0 To numData
 
             'Text 1

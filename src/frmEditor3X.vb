@@ -37,7 +37,8 @@ Public Class frmEditor3X
     End Sub
 
     Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
-        If (SaveFileDlg("*.dat|*.dat", "Save Item Data", Path.GetFileName(sOpenPath), sSavePath) = True) Then
+        ' There is nothing to save before a file is opened.
+        If lstData.Items.Count > 0 AndAlso (SaveFileDlg("*.dat|*.dat", "Save Item Data", Path.GetFileName(sOpenPath), sSavePath) = True) Then
             WriteFile(sSavePath)
         End If
     End Sub
@@ -166,6 +167,10 @@ Public Class frmEditor3X
     End Sub
 
     Private Sub WriteFile(ByVal Path As String)
+        ' Pointers must be rebuilt before the record table is written, because the table carries
+        ' them, and before the old file is deleted, because a missing text fails here.
+        RecalculateOffsets()
+
         ' File.OpenWrite does not truncate, so a shorter save would keep old bytes at the end.
         DeleteFileIfExist(Path)
 
@@ -182,10 +187,6 @@ Public Class frmEditor3X
         datfile.Write(ofsText)
         datfile.Write(szHeader)
 
-        ' Pointers must be rebuilt before the record table is written, because the table carries
-        ' them.
-        RecalculateOffsets()
-
         For i As Integer = 0 To numData
             datfile.Write(data1_ptr(i))
             datfile.Write(data1_data(i))
@@ -198,8 +199,8 @@ Public Class frmEditor3X
         Next
 
         ' Texts are written in the order data1, data2, data3 per entry, the same order
-        ' RecalculateOffsets accumulates. The first pointer, 0, is the byte right after the record
-        ' table.
+        ' RecalculateOffsets accumulates. The first pointer, 0, is the byte at ofsText + szHeader.
+        datfile.Seek(hdrOff, SeekOrigin.Begin)
         For j As Integer = 0 To numData
             datfile.Write(data1_txt(j))
             datfile.Write(data2_txt(j))

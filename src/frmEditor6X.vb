@@ -59,7 +59,8 @@ Public Class frmEditor6X
     End Sub
 
     Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
-        If SaveFileDlg("*.dat|*.dat", "Save Item Data", Path.GetFileName(sOpenPath), sSavePath) Then
+        ' There is nothing to save before a file is opened.
+        If lstData.Items.Count > 0 AndAlso SaveFileDlg("*.dat|*.dat", "Save Item Data", Path.GetFileName(sOpenPath), sSavePath) Then
             WriteFile(sSavePath)
         End If
     End Sub
@@ -154,6 +155,10 @@ Public Class frmEditor6X
     End Sub
 
     Private Sub WriteFile(ByVal Path As String)
+        ' Pointers must be rebuilt before the record table is written, because the table carries
+        ' them, and before the old file is deleted, because a missing text fails here.
+        RecalculateOffsets()
+
         ' File.OpenWrite does not truncate, so a shorter save would keep old bytes at the end.
         DeleteFileIfExist(Path)
 
@@ -168,10 +173,6 @@ Public Class frmEditor6X
         f.Write(szData)
         f.Write(ofsText)
         f.Write(szHeader)
-
-        ' Pointers must be rebuilt before the record table is written, because the table carries
-        ' them.
-        RecalculateOffsets()
 
         For i As Integer = 0 To numData
             f.Write(data1_ptr(i))
@@ -193,7 +194,8 @@ Public Class frmEditor6X
         Next
 
         ' Texts 1 to 7 of each entry in turn, the order RecalculateOffsets accumulates. The first
-        ' pointer, 0, is the byte right after the record table.
+        ' pointer, 0, is the byte at ofsText + szHeader.
+        f.Seek(ofsText + szHeader, SeekOrigin.Begin)
         For j As Integer = 0 To numData
             f.Write(data1_txt(j))
             f.Write(data2_txt(j))

@@ -84,39 +84,42 @@ Public Class frmStartup
     Private Sub btnIsoUnpack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIsoUnpack.Click
         If IO.File.Exists(sPathISO) Then
             ' The form is disabled while DoEvents runs, so clicks cannot start a second unpack or
-            ' repack partway through.
+            ' repack partway through. Finally enables it again, also when a step fails.
             Me.Enabled = False
 
-            ' extract iso_header.dat / iso_lba.mdg /iso_lba_dir.fid
-            ExtractFile(sPathISO, sISOHeader, ofsISOHeader, szISOHeader)
-            ExtractFile(sPathISO, sLBA, ofsLBA, szLBA)
-            ExtractFile(sPathISO, sLBADIR, ofsLBADIR, szLBADIR)
+            Try
+                ' extract iso_header.dat / iso_lba.mdg /iso_lba_dir.fid
+                ExtractFile(sPathISO, sISOHeader, ofsISOHeader, szISOHeader)
+                ExtractFile(sPathISO, sLBA, ofsLBA, szLBA)
+                ExtractFile(sPathISO, sLBADIR, ofsLBADIR, szLBADIR)
 
-            ' read out lba count
-            ReadLBA(sLBA)
+                ' read out lba count
+                ReadLBA(sLBA)
 
-            ' init progress bar / label for extract filenames
-            pbISO.Minimum = 0 : pbISO.Maximum = numLBA - 1 : pbISO.Value = 0
-            lblProgress.Text = String.Format("Unpack Files {0:D5}/{1:D5}", 0, numLBA)
-            Dim chkf As String = ""
+                ' init progress bar / label for extract filenames
+                pbISO.Minimum = 0 : pbISO.Maximum = numLBA - 1 : pbISO.Value = 0
+                lblProgress.Text = String.Format("Unpack Files {0:D5}/{1:D5}", 0, numLBA)
+                Dim chkf As String = ""
 
-            ' extract all files by lba
-            For i As Integer = 0 To numLBA - 1
-                chkf = String.Format("FILE{0:D5}.dat", i)
+                ' extract all files by lba
+                For i As Integer = 0 To numLBA - 1
+                    chkf = String.Format("FILE{0:D5}.dat", i)
 
-                ' Files are named by table index with five digits. Repack finds the
-                ' replace/content pair by this same name, so the numbering must not change.
-                ExtractFile(sPathISO, sPathContent & chkf, LBA_Offset(i), LBA_Size(i))
+                    ' Files are named by table index with five digits. Repack finds the
+                    ' replace/content pair by this same name, so the numbering must not change.
+                    ExtractFile(sPathISO, sPathContent & chkf, LBA_Offset(i), LBA_Size(i))
 
-                'update progress bar / label
-                pbISO.Value = i
-                lblProgress.Text = String.Format("Unpack Files {0:D5}/{1:D5}", i + 1, numLBA)
-                Application.DoEvents()
-            Next
+                    'update progress bar / label
+                    pbISO.Value = i
+                    lblProgress.Text = String.Format("Unpack Files {0:D5}/{1:D5}", i + 1, numLBA)
+                    Application.DoEvents()
+                Next
 
-            ' finished!
-            lblProgress.Text = "Ready"
-            Me.Enabled = True
+                ' finished!
+                lblProgress.Text = "Ready"
+            Finally
+                Me.Enabled = True
+            End Try
         Else
             MsgBox(String.Format("Can't find '{0}'!", sPathISO))
         End If
@@ -125,45 +128,48 @@ Public Class frmStartup
     Private Sub btnIsoRepack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIsoRepack.Click
         Me.Enabled = False
 
-        ' create new lba table / sizes with patches from iso_content/replace/
-        DeleteFileIfExist(sSZTBLNew)
-        ' This must run before GenerateNewSizetbl and before the write loop. Through ReadLBA it
-        ' fills numLBA, sizes, types and flags, and it replaces LBA_Offset with the new positions.
-        GenerateNewLBA(sLBA, sLBAPatch)
-        GenerateNewSizetbl(sSZTBLNew)
+        Try
+            ' create new lba table / sizes with patches from iso_content/replace/
+            DeleteFileIfExist(sSZTBLNew)
+            ' This must run before GenerateNewSizetbl and before the write loop. Through ReadLBA it
+            ' fills numLBA, sizes, types and flags, and it replaces LBA_Offset with the new positions.
+            GenerateNewLBA(sLBA, sLBAPatch)
+            GenerateNewSizetbl(sSZTBLNew)
 
-        ' create iso and write lba table and filesystem chart
-        DeleteFileIfExist(sPathISO2)
-        WriteFile(sPathISO2, sISOHeader, ofsISOHeader)
-        WriteFile(sPathISO2, sLBAPatch, ofsLBA)
-        WriteFile(sPathISO2, sLBADIR, ofsLBADIR)
+            ' create iso and write lba table and filesystem chart
+            DeleteFileIfExist(sPathISO2)
+            WriteFile(sPathISO2, sISOHeader, ofsISOHeader)
+            WriteFile(sPathISO2, sLBAPatch, ofsLBA)
+            WriteFile(sPathISO2, sLBADIR, ofsLBADIR)
 
-        ' init progress bar / label for extract filenames
-        pbISO.Minimum = 0 : pbISO.Maximum = numLBA - 1 : pbISO.Value = 0
-        lblProgress.Text = String.Format("Repack Files {0:D5}/{1:D5}", 0, numLBA)
-        Dim chkf As String = ""
+            ' init progress bar / label for extract filenames
+            pbISO.Minimum = 0 : pbISO.Maximum = numLBA - 1 : pbISO.Value = 0
+            lblProgress.Text = String.Format("Repack Files {0:D5}/{1:D5}", 0, numLBA)
+            Dim chkf As String = ""
 
-        ' write all files to right offset by lba
-        For i As Integer = 0 To numLBA - 1
-            chkf = String.Format("FILE{0:D5}.dat", i)
+            ' write all files to right offset by lba
+            For i As Integer = 0 To numLBA - 1
+                chkf = String.Format("FILE{0:D5}.dat", i)
 
-            If IO.File.Exists(sPathReplace & chkf) Then
-                ' get file from replace and write
-                WriteFile(sPathISO2, sPathReplace & chkf, LBA_Offset(i))
-            Else
-                ' get file from content and write
-                WriteFile(sPathISO2, sPathContent & chkf, LBA_Offset(i))
-            End If
+                If IO.File.Exists(sPathReplace & chkf) Then
+                    ' get file from replace and write
+                    WriteFile(sPathISO2, sPathReplace & chkf, LBA_Offset(i))
+                Else
+                    ' get file from content and write
+                    WriteFile(sPathISO2, sPathContent & chkf, LBA_Offset(i))
+                End If
 
-            'update progress bar / label
-            pbISO.Value = i
-            lblProgress.Text = String.Format("Repack Files {0:D5}/{1:D5}", i + 1, numLBA)
-            Application.DoEvents()
-        Next
+                'update progress bar / label
+                pbISO.Value = i
+                lblProgress.Text = String.Format("Repack Files {0:D5}/{1:D5}", i + 1, numLBA)
+                Application.DoEvents()
+            Next
 
-        ' finished!
-        lblProgress.Text = "Ready"
-        Me.Enabled = True
+            ' finished!
+            lblProgress.Text = "Ready"
+        Finally
+            Me.Enabled = True
+        End Try
     End Sub
 
     Private Sub ExtractFile(ByVal ISOPath As String, ByVal OutPath As String, ByVal Offset As Long, ByVal Size As Long)

@@ -7,7 +7,15 @@ Public Class EditorTests
 
     <Fact>
     Public Sub Editor1XAppliesAndSavesWithPointersRebuilt()
-        Dim src() As Byte = MakeDat("t1x.dat", 8, {0}, {({POTION}), ({ETHER}), ({ELIXIR})})
+        ' The texts start 16 bytes after the records, where ofsText + szHeader points.
+        Dim src() As Byte = MakeDat("t1x.dat", 8, {0}, {({POTION}), ({ETHER}), ({ELIXIR})}, 16)
+
+        ' With no texts, as before any file is opened, a save fails before the chosen file is
+        ' touched.
+        Using frm As New frmEditor1X
+            Assert.ThrowsAny(Of Exception)(Sub() CallPrivate(frm, "WriteFile", sRoot & "t1x.dat"))
+        End Using
+        Assert.Equal(src, File.ReadAllBytes(sRoot & "t1x.dat"))
 
         Using frm As New frmEditor1X
             frm.Show()
@@ -37,7 +45,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub Editor2XAppliesBothTextsAndSaves()
-        MakeDat("t2x.dat", 20, {0, 4}, {({POTION, HEALS}), ({ETHER, CURES})})
+        MakeDat("t2x.dat", 20, {0, 4}, {({POTION, HEALS}), ({ETHER, CURES})}, 8)
 
         Using frm As New frmEditor2X
             frm.Show()
@@ -101,10 +109,10 @@ Public Class EditorTests
     End Sub
 
     <Theory>
-    <InlineData(&HE4, 172)>
-    <InlineData(84, 36)>
-    Public Sub Editor3XAppliesAndSavesBothRecordSizes(ByVal szData As Integer, ByVal ptr3 As Integer)
-        Dim src() As Byte = MakeDat("t3x.dat", szData, {0, 4, ptr3}, {({POTION, HEALS, ETHER}), ({ELIXIR, CURES, DASH})})
+    <InlineData(&HE4, 172, 0)>
+    <InlineData(84, 36, 16)>
+    Public Sub Editor3XAppliesAndSavesBothRecordSizes(ByVal szData As Integer, ByVal ptr3 As Integer, ByVal Pad As Integer)
+        Dim src() As Byte = MakeDat("t3x.dat", szData, {0, 4, ptr3}, {({POTION, HEALS, ETHER}), ({ELIXIR, CURES, DASH})}, Pad)
 
         Using frm As New frmEditor3X
             frm.Show()
@@ -119,7 +127,7 @@ Public Class EditorTests
             CallPrivate(frm, "WriteFile", sRoot & "t3x_new.dat")
         End Using
 
-        Dim expected() As Byte = MakeDat("t3x.dat", szData, {0, 4, ptr3}, {({POTION, HEALS, ETHER}), ({ETHER, CURES, POTION})})
+        Dim expected() As Byte = MakeDat("t3x.dat", szData, {0, 4, ptr3}, {({POTION, HEALS, ETHER}), ({ETHER, CURES, POTION})}, Pad)
         Assert.Equal(expected, File.ReadAllBytes(sRoot & "t3x_new.dat"))
         Assert.NotEqual(src, expected)
     End Sub
@@ -128,7 +136,7 @@ Public Class EditorTests
     Public Sub Editor6XSavesSevenTextsAndEveryOtherByte()
         Dim src() As Byte = MakeDat("t6x.dat", 128, {0, 4, 8, 12, 16, 20, 72}, {
             ({POTION, HEALS, ETHER, CURES, ELIXIR, DASH, POTION}),
-            ({ETHER, DASH, CURES, POTION, HEALS, ELIXIR, ETHER})})
+            ({ETHER, DASH, CURES, POTION, HEALS, ELIXIR, ETHER})}, 24)
 
         Using frm As New frmEditor6X
             frm.Show()

@@ -55,6 +55,12 @@ Public Class IsoTests
     Public Sub UnpackWritesEveryPartOfTheIso()
         Using frm As New frmStartup
             frm.Show()
+            ' An image too short to hold the sector table fails, and the window takes clicks again.
+            File.WriteAllBytes(sRoot & "ffx2_int.iso", Part(0, 16))
+            Assert.ThrowsAny(Of Exception)(Sub() frm.btnIsoUnpack.PerformClick())
+            Assert.True(frm.Enabled)
+
+            File.WriteAllBytes(sRoot & "ffx2_int.iso", iso)
             frm.btnIsoUnpack.PerformClick()
             Assert.Equal("Ready", frm.lblProgress.Text)
         End Using
@@ -76,6 +82,10 @@ Public Class IsoTests
 
         Using frm As New frmStartup
             frm.Show()
+            ' Before the unpack content\ is empty: repack fails, and the window takes clicks again.
+            Assert.ThrowsAny(Of Exception)(Sub() frm.btnIsoRepack.PerformClick())
+            Assert.True(frm.Enabled)
+
             frm.btnIsoUnpack.PerformClick()
             File.WriteAllBytes(sRoot & "replace\FILE00003.dat", repl)
             frm.btnIsoRepack.PerformClick()

@@ -33,16 +33,17 @@ Module TestHelpers
 
     ''' <summary>
     ''' Writes a .dat file as the editors read it: 1, 0, 0, 0, then count - 1, szData, ofsText and
-    ''' szHeader, the records, and the texts packed in entry order right after the records. Each
-    ''' record holds a pointer at every place of PtrPos; every other byte gets a value of its own.
+    ''' szHeader, the records, Pad zero bytes, and the texts packed in entry order from
+    ''' ofsText + szHeader. Each record holds a pointer at every place of PtrPos; every other byte
+    ''' gets a value of its own.
     ''' </summary>
-    Public Function MakeDat(ByVal Name As String, ByVal szData As Integer, ByVal PtrPos() As Integer, ByVal Texts()() As String) As Byte()
+    Public Function MakeDat(ByVal Name As String, ByVal szData As Integer, ByVal PtrPos() As Integer, ByVal Texts()() As String, Optional ByVal Pad As Integer = 0) As Byte()
         Dim ms As New MemoryStream
         Dim w As New BinaryWriter(ms)
         Dim ofs As Integer = 0
 
         w.Write(1) : w.Write(0) : w.Write(0) : w.Write(0)
-        w.Write(Texts.Length - 1) : w.Write(szData) : w.Write(Texts.Length * szData) : w.Write(32)
+        w.Write(Texts.Length - 1) : w.Write(szData) : w.Write(Texts.Length * szData + Pad) : w.Write(32)
 
         For i As Integer = 0 To Texts.Length - 1
             Dim rec(szData - 1) As Byte
@@ -55,6 +56,7 @@ Module TestHelpers
             Next
             w.Write(rec)
         Next
+        w.Write(New Byte(Pad - 1) {})
 
         For Each entry As String() In Texts
             For Each sText As String In entry

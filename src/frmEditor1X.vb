@@ -97,25 +97,25 @@ Public Class frmEditor1X
 
         pos = ofsText + szHeader
 
-        bwrt.Write(CType(1, Int32))
-        bwrt.Write(CType(0, Int32))
-        bwrt.Write(CType(0, Int32))
-        bwrt.Write(CType(0, Int32))
-        bwrt.Write(CType(numData, Int32))
-        bwrt.Write(CType(szData, Int32))
-        bwrt.Write(CType(ofsText, Int32))
-        bwrt.Write(CType(szHeader, Int32))
+        bwrt.Write(1)
+        bwrt.Write(0)
+        bwrt.Write(0)
+        bwrt.Write(0)
+        bwrt.Write(numData)
+        bwrt.Write(szData)
+        bwrt.Write(ofsText)
+        bwrt.Write(szHeader)
 
         For i As Integer = 0 To numData
-            bwrt.Write(CType(data1_ptr(i), UInt16))
-            bwrt.Write(CType(data1_data(i), UInt16))
-            bwrt.Write(CType(other_data(i), Byte()))
+            bwrt.Write(data1_ptr(i))
+            bwrt.Write(data1_data(i))
+            bwrt.Write(other_data(i))
         Next
 
         ' The texts start at ofsText + szHeader, which may lie past the end of the records.
         bwrt.Seek(pos, SeekOrigin.Begin)
         For i As Integer = 0 To numData
-            bwrt.Write(CType(data1_txt(i), Byte()))
+            bwrt.Write(data1_txt(i))
         Next
 
         bwrt.Close()

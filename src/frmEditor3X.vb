@@ -87,9 +87,9 @@ Public Class frmEditor3X
 
         If (idx > -1) Then
             ' Each box shows the field's data value and the text length in bytes.
-            txtOffset1.Text = CStr(data1_data(idx)) & " - " & CStr(data1_txt(idx).Length)
-            txtOffset2.Text = CStr(data2_data(idx)) & " - " & CStr(data2_txt(idx).Length)
-            txtOffset3.Text = CStr(data3_data(idx)) & " - " & CStr(data3_txt(idx).Length)
+            txtOffset1.Text = data1_data(idx) & " - " & data1_txt(idx).Length
+            txtOffset2.Text = data2_data(idx) & " - " & data2_txt(idx).Length
+            txtOffset3.Text = data3_data(idx) & " - " & data3_txt(idx).Length
 
             data1_txt_str(idx) = ByteArrayToString(data1_txt(idx), 0)
             data2_txt_str(idx) = ByteArrayToString(data2_txt(idx), 0)

@@ -93,10 +93,6 @@ Public Class frmEditor1X
         DeleteFileIfExist(Path)
         Dim bwrt As New BinaryWriter(File.OpenWrite(Path))
 
-        Dim pos As Integer
-
-        pos = ofsText + szHeader
-
         bwrt.Write(1)
         bwrt.Write(0)
         bwrt.Write(0)
@@ -113,7 +109,7 @@ Public Class frmEditor1X
         Next
 
         ' The texts start at ofsText + szHeader, which may lie past the end of the records.
-        bwrt.Seek(pos, SeekOrigin.Begin)
+        bwrt.Seek(ofsText + szHeader, SeekOrigin.Begin)
         For i As Integer = 0 To numData
             bwrt.Write(data1_txt(i))
         Next

@@ -289,8 +289,6 @@ Public Class frmEditor2X
         BinaryW = New BinaryWriter(System.IO.File.OpenWrite(Path))
 
         'Write Magic
-        Dim ofs As Integer = ofsText + szHeader
-
         ' Integer literals write 4 bytes each, so these four fill the 16-byte block that ReadFile
         ' skips with its seek to &H10.
         BinaryW.Write(&H1)
@@ -319,7 +317,7 @@ Public Class frmEditor2X
         Next
 
         'Write Text
-        BinaryW.Seek(ofs, SeekOrigin.Begin)
+        BinaryW.Seek(ofsText + szHeader, SeekOrigin.Begin)
         For i As Integer = 0 To numData
 
             'Text 1

@@ -175,7 +175,6 @@ Public Class frmEditor3X
         DeleteFileIfExist(Path)
 
         Dim datfile As New BinaryWriter(File.OpenWrite(Path))
-        Dim hdrOff As Integer = ofsText + szHeader
 
         ' Four Int32 values fill the 16 bytes that ReadFile skips before numData.
         datfile.Write(1)
@@ -200,7 +199,7 @@ Public Class frmEditor3X
 
         ' Texts are written in the order data1, data2, data3 per entry, the same order
         ' RecalculateOffsets accumulates. The first pointer, 0, is the byte at ofsText + szHeader.
-        datfile.Seek(hdrOff, SeekOrigin.Begin)
+        datfile.Seek(ofsText + szHeader, SeekOrigin.Begin)
         For j As Integer = 0 To numData
             datfile.Write(data1_txt(j))
             datfile.Write(data2_txt(j))

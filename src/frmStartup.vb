@@ -88,7 +88,7 @@ Public Class frmStartup
             Me.Enabled = False
 
             Try
-                ' extract iso_header.dat / iso_lba.mdg /iso_lba_dir.fid
+                ' extract iso_header.dat / cdrom.mdg / cdrom.fid
                 ExtractFile(sPathISO, sISOHeader, ofsISOHeader, szISOHeader)
                 ExtractFile(sPathISO, sLBA, ofsLBA, szLBA)
                 ExtractFile(sPathISO, sLBADIR, ofsLBADIR, szLBADIR)
@@ -99,15 +99,15 @@ Public Class frmStartup
                 ' init progress bar / label for extract filenames
                 pbISO.Minimum = 0 : pbISO.Maximum = numLBA - 1 : pbISO.Value = 0
                 lblProgress.Text = String.Format("Unpack Files {0:D5}/{1:D5}", 0, numLBA)
-                Dim chkf As String = ""
+                Dim sFile As String = ""
 
                 ' extract all files by lba
                 For i As Integer = 0 To numLBA - 1
-                    chkf = String.Format("FILE{0:D5}.dat", i)
+                    sFile = String.Format("FILE{0:D5}.dat", i)
 
                     ' Files are named by table index with five digits. Repack finds the
                     ' replace/content pair by this same name, so the numbering must not change.
-                    ExtractFile(sPathISO, sPathContent & chkf, LBA_Offset(i), LBA_Size(i))
+                    ExtractFile(sPathISO, sPathContent & sFile, LBA_Offset(i), LBA_Size(i))
 
                     'update progress bar / label
                     pbISO.Value = i
@@ -129,7 +129,7 @@ Public Class frmStartup
         Me.Enabled = False
 
         Try
-            ' create new lba table / sizes with patches from iso_content/replace/
+            ' create new lba table / sizes with patches from replace\
             DeleteFileIfExist(sSZTBLNew)
             ' This must run before GenerateNewSizetbl and before the write loop. Through ReadLBA it
             ' fills numLBA, sizes, types and flags, and it replaces LBA_Offset with the new positions.
@@ -145,18 +145,18 @@ Public Class frmStartup
             ' init progress bar / label for extract filenames
             pbISO.Minimum = 0 : pbISO.Maximum = numLBA - 1 : pbISO.Value = 0
             lblProgress.Text = String.Format("Repack Files {0:D5}/{1:D5}", 0, numLBA)
-            Dim chkf As String = ""
+            Dim sFile As String = ""
 
             ' write all files to right offset by lba
             For i As Integer = 0 To numLBA - 1
-                chkf = String.Format("FILE{0:D5}.dat", i)
+                sFile = String.Format("FILE{0:D5}.dat", i)
 
-                If IO.File.Exists(sPathReplace & chkf) Then
+                If IO.File.Exists(sPathReplace & sFile) Then
                     ' get file from replace and write
-                    WriteFile(sPathISO2, sPathReplace & chkf, LBA_Offset(i))
+                    WriteFile(sPathISO2, sPathReplace & sFile, LBA_Offset(i))
                 Else
                     ' get file from content and write
-                    WriteFile(sPathISO2, sPathContent & chkf, LBA_Offset(i))
+                    WriteFile(sPathISO2, sPathContent & sFile, LBA_Offset(i))
                 End If
 
                 'update progress bar / label
@@ -246,7 +246,7 @@ Public Class frmStartup
 
     Private Sub GenerateNewLBA(ByVal OldPath As String, ByVal Path As String)
         Dim binWriter As IO.BinaryWriter
-        Dim j As Integer
+        Dim szAligned As Integer
         Dim fill As Long = ofsStart
         Dim sFile As String = ""
 
@@ -269,15 +269,15 @@ Public Class frmStartup
                 x = (&H800 - FileLen(sPathReplace & sFile) Mod &H800) / 8
                 ' fill must stay a multiple of 2048 so that fill / 2048 is an exact sector number.
                 LBA_Data_new(r) = (fill / 2048) Or 0 Or (CUInt(x) << 24)
-                j = CalcAlignment(FileLen(sPathReplace & sFile), 2048)
+                szAligned = CalcAlignment(FileLen(sPathReplace & sFile), 2048)
             Else
                 LBA_Data_new(r) = (fill / 2048) Or (CUInt(LBA_Flag(r)) << 22) Or (CUInt(LBA_Type(r)) << 24)
-                j = CalcAlignment(FileLen(sPathContent & sFile), 2048)
+                szAligned = CalcAlignment(FileLen(sPathContent & sFile), 2048)
             End If
             ' setup offset for next file
             LBA_Offset(r) = fill
             ' fill += next file length
-            fill += j
+            fill += szAligned
 
             ' update progress bar / label
             If (r + 1 Mod CInt(maxLBA / 100)) Then

@@ -227,7 +227,7 @@ Public Class frmEditor2X
         szHeader = BinaryR.ReadInt32
 
         'Read File + Decode Text
-        Dim intbakPosition As Long
+        Dim bakPosition As Long
 
         ' Runs numData + 1 times, like every loop over the entries, so indices stay in step with
         ' lstData and the CSV lines.
@@ -247,7 +247,7 @@ Public Class frmEditor2X
             other_data(i) = BinaryR.ReadBytes(szData - 8)
 
             '
-            intbakPosition = BinaryR.BaseStream.Position
+            bakPosition = BinaryR.BaseStream.Position
 
             'Read Name
             BinaryR.BaseStream.Seek(ofsText + szHeader + data1_ptr(i), SeekOrigin.Begin)
@@ -260,7 +260,7 @@ Public Class frmEditor2X
             data2_txt(i) = ReadTextArray(BinaryR)
 
             '
-            BinaryR.BaseStream.Seek(intbakPosition, SeekOrigin.Begin)
+            BinaryR.BaseStream.Seek(bakPosition, SeekOrigin.Begin)
 
             'Add
             Dim str As String = String.Format("{0:D4} - {1}", i, TranslateWithTableHEXtoCHAR(ByteArrayToString(data1_txt(i), data1_txt(i).Length)))
